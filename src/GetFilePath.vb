@@ -1,0 +1,35 @@
+Imports System.Windows.Forms
+
+Module GetFilePath
+    Sub Main()
+
+        Dim s As String
+        Try
+            s = "GetFilePath"
+
+            Dim objShellWindows As Object
+            Dim objWindow As Object
+            Dim objDoc As Object
+            Dim strFile As String = ""
+
+            For Each objShellWindows In CreateObject("Shell.Application").Windows
+                ' Only documents whose type name holds ShellFolder past the first character are
+                ' read.
+                If InStr(TypeName(objShellWindows.Document), "ShellFolder") > 1 Then
+                    For Each objWindow In objShellWindows.Document.SelectedItems
+                        strFile &= objWindow.Path & vbCrLf
+                    Next
+                End If
+            Next
+
+            ' An empty selection throws here; the Catch swallows it, leaving the clipboard
+            ' unchanged.
+            Clipboard.SetText(strFile)
+        Catch ex As Exception
+
+        End Try
+
+
+    End Sub
+
+End Module
