@@ -1,7 +1,11 @@
 Imports System.Windows.Forms
 
 Module GetFilePath
-    Sub Main()
+    Sub Main(ByVal args() As String)
+        If args.Length = 0 Then
+            Application.Run(New frmOption)
+            Return
+        End If
 
         Dim s As String
         Try
