@@ -10,20 +10,28 @@ Public Class frmOption
         Dim name As String = "MyApplicationで開く"
 
         'システムのバージョンによってはエラー
-        Dim cKey As RegistryKey = _
-        Registry.ClassesRoot.CreateSubKey("*\shell\" _
-            & name & "\command")
-        ' 既定値を設定
-        cKey.SetValue("", cmdtext)
-        ' 閉じる
-        cKey.Close()
+        Try
+            Dim cKey As RegistryKey = _
+            Registry.ClassesRoot.CreateSubKey("*\shell\" _
+                & name & "\command")
+            ' 既定値を設定
+            cKey.SetValue("", cmdtext)
+            ' 閉じる
+            cKey.Close()
+        Catch ex As Exception
+            MessageBox.Show(ex.Message)
+        End Try
     End Sub
 
     Private Sub btnUnregister_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnUnregister.Click
         ' Must equal the name used when registering.
         Dim name As String = "MyApplicationで開く"
         'システムのバージョンによってはエラー
-        Registry.ClassesRoot.DeleteSubKeyTree("*\shell\" & name)
+        Try
+            Registry.ClassesRoot.DeleteSubKeyTree("*\shell\" & name, False)
+        Catch ex As Exception
+            MessageBox.Show(ex.Message)
+        End Try
     End Sub
 
 End Class

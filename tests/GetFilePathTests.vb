@@ -12,6 +12,7 @@ Public Class GetFilePathTests
         Dim opened As Form = Nothing
         Dim command As Object = Nothing
         Dim menuAfterUnregister As RegistryKey = Nothing
+        Dim unregisterAgainError As Exception = Nothing
         Dim onIdle As EventHandler =
             Sub()
                 RemoveHandler Application.Idle, onIdle
@@ -20,6 +21,8 @@ Public Class GetFilePathTests
                 command = Registry.ClassesRoot.OpenSubKey(MenuKey & "\command").GetValue("")
                 CType(opened.Controls("btnUnregister"), Button).PerformClick()
                 menuAfterUnregister = Registry.ClassesRoot.OpenSubKey(MenuKey)
+                ' Unregister with no entry left is no error.
+                unregisterAgainError = Record.Exception(Sub() CType(opened.Controls("btnUnregister"), Button).PerformClick())
                 opened.Close()
             End Sub
         AddHandler Application.Idle, onIdle
@@ -29,6 +32,7 @@ Public Class GetFilePathTests
         Assert.IsType(Of GetFilePath.frmOption)(opened)
         Assert.Equal("""" & Application.ExecutablePath & """ %1", command)
         Assert.Null(menuAfterUnregister)
+        Assert.Null(unregisterAgainError)
     End Sub
 
     <Fact>
