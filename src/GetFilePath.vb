@@ -7,13 +7,9 @@ Module GetFilePath
             Return
         End If
 
-        Dim s As String
         Try
-            s = "GetFilePath"
-
             Dim objShellWindows As Object
             Dim objWindow As Object
-            Dim objDoc As Object
             Dim strFile As String = ""
 
             For Each objShellWindows In CreateObject("Shell.Application").Windows
