@@ -8,16 +8,16 @@ Module GetFilePath
         End If
 
         Try
-            Dim objShellWindows As Object
-            Dim objWindow As Object
+            Dim objShellWindow As Object
+            Dim objItem As Object
             Dim strFile As String = ""
 
-            For Each objShellWindows In CreateObject("Shell.Application").Windows
+            For Each objShellWindow In CreateObject("Shell.Application").Windows
                 ' Only documents whose type name holds ShellFolder past the first character are
                 ' read.
-                If InStr(TypeName(objShellWindows.Document), "ShellFolder") > 1 Then
-                    For Each objWindow In objShellWindows.Document.SelectedItems
-                        strFile &= objWindow.Path & vbCrLf
+                If InStr(TypeName(objShellWindow.Document), "ShellFolder") > 1 Then
+                    For Each objItem In objShellWindow.Document.SelectedItems
+                        strFile &= objItem.Path & vbCrLf
                     Next
                 End If
             Next
